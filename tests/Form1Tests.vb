@@ -1,12 +1,16 @@
 Imports System.IO
-Imports System.Linq
 Imports System.Windows.Forms
 Imports WindowsApplication1
 Imports Xunit
 
 Public Class Form1Tests
+    Implements IDisposable
 
     Private ReadOnly root As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Directory.Exists(root) Then Directory.Delete(root, True)
+    End Sub
 
     Private Shared Function Ctl(Of T As Control)(form As Form, name As String) As T
         Return CType(form.Controls(name), T)
