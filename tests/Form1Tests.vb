@@ -125,6 +125,7 @@ Public Class Form1Tests
     Public Sub Stop_ends_the_program()
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WindowsApplication1.exe")
         Dim program As Process = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False})
+        ' 200,620 lies inside the Stop button whether or not Mono scales the window to its font.
         Dim click As Process = Process.Start("xdotool", "search --sync --onlyvisible --name ^Form1$ sleep 1 mousemove --window %1 200 620 click 1")
         Try
             Assert.True(program.WaitForExit(30000))
