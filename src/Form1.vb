@@ -78,6 +78,7 @@ Public Class Form1
 
     Private Sub cmdZoekCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZoekCopy.Click
         LblBestandsnaam.Text = openfile()
+        If LblBestandsnaam.Text = "" Then Exit Sub
         ' The chosen name is the backup root, and each extension gets its own subfolder under it,
         ' e.g. D:\Backup\ plus PDF\.
         LblBestandsnaam.Text = LblBestandsnaam.Text + "\"
@@ -138,7 +139,7 @@ Public Class Form1
                 Loop
                 testfile = testFileBuf
 
-                ' A copy that fails is skipped without notice.
+                ' A copy that fails is reported, and the next file follows.
                 copieren(pathbestand, testfile)
             Next
             ListBox1.Refresh()
@@ -175,7 +176,7 @@ Public Class Form1
 
 
         Catch ex As Exception
-
+            MsgBox(pathbestand & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub

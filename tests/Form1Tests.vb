@@ -30,6 +30,35 @@ Public Class Form1Tests
         Next
     End Sub
 
+    ' Answers the dialogs the program opens modal on this thread: the first, its file dialog, gets
+    ' the name, or is cancelled when the name is Nothing; each later one, a message box, is counted
+    ' and closed.
+    Private Shared Function Answer(form As Form, name As String) As List(Of Form)
+        Dim notices As New List(Of Form)
+        Dim picked As Boolean = False
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   For Each dialog As Form In Application.OpenForms
+                                       If dialog Is form OrElse Not dialog.Visible OrElse notices.Contains(dialog) Then Continue For
+                                       If picked Then
+                                           notices.Add(dialog)
+                                           dialog.Close()
+                                       ElseIf name Is Nothing Then
+                                           picked = True
+                                           dialog.Close()
+                                       Else
+                                           picked = True
+                                           dialog.ActiveControl.Text = name
+                                           CType(dialog.AcceptButton, Button).PerformClick()
+                                       End If
+                                       Exit For
+                                   Next
+                               End Sub
+        AddHandler form.Disposed, Sub() timer.Dispose()
+        timer.Start()
+        Return notices
+    End Function
+
     <Fact>
     Public Sub Opening_lists_the_extensions_and_the_Documents_folder()
         Using form As New Form1()
@@ -99,19 +128,7 @@ Public Class Form1Tests
             form.Show()
             Ctl(Of TextBox)(form, "TxtCopyVan").Text = root
             Check(form, "TXT", "LOG")
-            ' Answers the program's own file dialog, which runs modal on this thread.
-            Dim answer As New Timer With {.Interval = 200}
-            AddHandler answer.Tick, Sub()
-                                        For Each dialog As Form In Application.OpenForms
-                                            If dialog IsNot form AndAlso dialog.AcceptButton IsNot Nothing Then
-                                                answer.Stop()
-                                                dialog.ActiveControl.Text = target
-                                                CType(dialog.AcceptButton, Button).PerformClick()
-                                                Exit For
-                                            End If
-                                        Next
-                                    End Sub
-            answer.Start()
+            Answer(form, target)
             Ctl(Of Button)(form, "cmdZoekCopy").PerformClick()
         End Using
         Assert.Equal({"LOG", "TXT"}, Directory.GetDirectories(target).Select(Function(d) Path.GetFileName(d)).OrderBy(Function(s) s))
@@ -119,6 +136,37 @@ Public Class Form1Tests
         Dim copies As String = Path.Combine(target, "TXT")
         Assert.Equal({"N(1).TXT", "N.TXT"}, Directory.GetFiles(copies).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(s) s))
         Assert.Equal({"first", "second"}, Directory.GetFiles(copies).Select(Function(f) File.ReadAllText(f)).OrderBy(Function(s) s))
+    End Sub
+
+    <Fact>
+    Public Sub Zoek_en_backup_cancelled_copies_nothing()
+        MakeFile("M.MHT")
+        Using form As New Form1()
+            form.Show()
+            Ctl(Of TextBox)(form, "TxtCopyVan").Text = root
+            Check(form, "MHT")
+            Answer(form, Nothing)
+            Ctl(Of Button)(form, "cmdZoekCopy").PerformClick()
+            Assert.Empty(Ctl(Of ListBox)(form, "ListBox1").Items)
+        End Using
+        ' Without a chosen folder the backup root would be the drive's root.
+        Assert.False(Directory.Exists("\MHT"))
+    End Sub
+
+    <Fact>
+    Public Sub Zoek_en_backup_reports_a_file_it_cannot_copy()
+        Dim locked As String = MakeFile("N.TXT", "locked")
+        MakeFile("O.TXT", "free")
+        Dim target As String = Path.Combine(root, "target")
+        Using form As New Form1(), hold As New FileStream(locked, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            form.Show()
+            Ctl(Of TextBox)(form, "TxtCopyVan").Text = root
+            Check(form, "TXT")
+            Dim notices As List(Of Form) = Answer(form, target)
+            Ctl(Of Button)(form, "cmdZoekCopy").PerformClick()
+            Assert.Equal(1, notices.Count)
+        End Using
+        Assert.Equal({"O.TXT"}, Directory.GetFiles(Path.Combine(target, "TXT")).Select(Function(f) Path.GetFileName(f)))
     End Sub
 
     <Fact>
