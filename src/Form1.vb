@@ -94,7 +94,12 @@ Public Class Form1
             Dim Pathfile As String = LblBestandsnaam.Text + CheckedListBox1.CheckedItems.Item(i).ToString + "\"
 
             If Not Directory.Exists(Pathfile) Then
-                MkDir(Pathfile)
+                Try
+                    MkDir(Pathfile)
+                Catch ex As Exception
+                    MsgBox(Pathfile & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End Try
             End If
 
 

@@ -170,6 +170,20 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub Zoek_en_backup_into_an_existing_file_reports_it()
+        MakeFile("N.TXT")
+        Dim picked As String = MakeFile("picked.LOG")
+        Using form As New Form1()
+            form.Show()
+            Ctl(Of TextBox)(form, "TxtCopyVan").Text = root
+            Check(form, "TXT", "LOG")
+            Dim notices As List(Of Form) = Answer(form, picked)
+            Ctl(Of Button)(form, "cmdZoekCopy").PerformClick()
+            Assert.Equal(1, notices.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Stop_ends_the_program()
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WindowsApplication1.exe")
         Dim program As Process = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False})
