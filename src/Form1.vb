@@ -1,7 +1,7 @@
 Imports System.IO
 
 Public Class Form1
-    Dim rslts As List(Of String)
+    Dim resultaten As List(Of String)
     ''' <summary>
     ''' These counters keep growing across searches. Only the copy handler resets them, after each
     ''' extension.
@@ -18,19 +18,19 @@ Public Class Form1
             ' The scan runs on the UI thread, so the cursor and labels repaint only when refreshed
             ' by hand.
             Refresh()
-            rslts = New List(Of String)
+            resultaten = New List(Of String)
             If TxtCopyVan.Text = "" Then
                 TxtCopyVan.Text = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
             End If
             TxtCopyVan.Refresh()
 
 
-            foo(TxtCopyVan.Text, CheckedListBox1.CheckedItems.Item(i).ToString)
+            ZoekBestanden(TxtCopyVan.Text, CheckedListBox1.CheckedItems.Item(i).ToString)
 
             ' The list is cleared on each pass, so after the loop it shows only the last checked
             ' extension's results.
             ListBox1.Items.Clear()
-            ListBox1.Items.AddRange(rslts.ToArray())
+            ListBox1.Items.AddRange(resultaten.ToArray())
 
 
             Cursor = Cursors.Default
@@ -38,24 +38,24 @@ Public Class Form1
     End Sub
 
 
-    Private Sub foo(ByVal aDir As String, ByVal extentie As String)
+    Private Sub ZoekBestanden(ByVal aDir As String, ByVal extentie As String)
         ' If listing a folder fails, nothing from that folder or below it is added, and the caller
         ' goes on with its next subfolder.
         Try
             Dim dInfo As New DirectoryInfo(aDir)
             ' The checked item text becomes the pattern, e.g. "*.DOC". On Windows a three-letter
             ' pattern like this also matches longer extensions such as DOCX.
-            Dim itemp() As FileInfo = dInfo.GetFiles("*." & extentie)
-            Dim itemd() As DirectoryInfo = dInfo.GetDirectories
-            For Each rst As FileInfo In itemp
+            Dim bestanden() As FileInfo = dInfo.GetFiles("*." & extentie)
+            Dim mappen() As DirectoryInfo = dInfo.GetDirectories
+            For Each bestand As FileInfo In bestanden
                 fiteller += 1
-                rslts.Add(rst.FullName)
+                resultaten.Add(bestand.FullName)
                 Label1.Text = " Files: " & fiteller
             Next
 
-            For Each dRst As DirectoryInfo In itemd
+            For Each map As DirectoryInfo In mappen
                 dirteller += 1
-                foo(dRst.FullName, extentie)
+                ZoekBestanden(map.FullName, extentie)
                 Label2.Text = " Directories: " & dirteller
             Next
 
@@ -107,24 +107,24 @@ Public Class Form1
             ListBox1.Items.Add(CheckedListBox1.CheckedItems.Item(i))
             Cursor = Cursors.WaitCursor
             Refresh()
-            rslts = New List(Of String)
+            resultaten = New List(Of String)
             If TxtCopyVan.Text = "" Then
                 TxtCopyVan.Text = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
             End If
             TxtCopyVan.Refresh()
 
 
-            foo(TxtCopyVan.Text, CheckedListBox1.CheckedItems.Item(i).ToString)
+            ZoekBestanden(TxtCopyVan.Text, CheckedListBox1.CheckedItems.Item(i).ToString)
 
             ListBox1.Items.Clear()
-            ListBox1.Items.AddRange(rslts.ToArray())
+            ListBox1.Items.AddRange(resultaten.ToArray())
 
             Cursor = Cursors.Default
 
 
             Dim pathbestand As String = ""
             Dim teller As Integer = 0
-            ' This reads back ListBox1, which was just filled from rslts, so it must stay after
+            ' This reads back ListBox1, which was just filled from resultaten, so it must stay after
             ' the AddRange above. It holds only this extension's files.
             For j As Integer = 0 To ListBox1.Items.Count - 1 Step 1
                 pathbestand = ListBox1.Items.Item(j).ToString
