@@ -33,7 +33,7 @@ Partial Class Form1
         Me.TxtCopyVan = New System.Windows.Forms.TextBox()
         Me.CmdKiesAlles = New System.Windows.Forms.Button()
         Me.cmdZoekCopy = New System.Windows.Forms.Button()
-        Me.CmdZOEk = New System.Windows.Forms.Button()
+        Me.CmdZoek = New System.Windows.Forms.Button()
         Me.CmdStop = New System.Windows.Forms.Button()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
@@ -136,16 +136,16 @@ Partial Class Form1
         Me.cmdZoekCopy.TabIndex = 8
         Me.cmdZoekCopy.UseVisualStyleBackColor = True
         '
-        'CmdZOEk
+        'CmdZoek
         '
-        Me.CmdZOEk.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.CmdZOEk.BackgroundImage = My.Resources.Resources.zoek1
-        Me.CmdZOEk.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.CmdZOEk.Location = New System.Drawing.Point(51, 560)
-        Me.CmdZOEk.Name = "CmdZOEk"
-        Me.CmdZOEk.Size = New System.Drawing.Size(84, 74)
-        Me.CmdZOEk.TabIndex = 3
-        Me.CmdZOEk.UseVisualStyleBackColor = True
+        Me.CmdZoek.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.CmdZoek.BackgroundImage = My.Resources.Resources.zoek1
+        Me.CmdZoek.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.CmdZoek.Location = New System.Drawing.Point(51, 560)
+        Me.CmdZoek.Name = "CmdZoek"
+        Me.CmdZoek.Size = New System.Drawing.Size(84, 74)
+        Me.CmdZoek.TabIndex = 3
+        Me.CmdZoek.UseVisualStyleBackColor = True
         '
         'CmdStop
         '
@@ -220,7 +220,7 @@ Partial Class Form1
         Me.Controls.Add(Me.CheckedListBox1)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.CmdZOEk)
+        Me.Controls.Add(Me.CmdZoek)
         Me.Controls.Add(Me.CmdStop)
         Me.Controls.Add(Me.ListBox1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -233,7 +233,7 @@ Partial Class Form1
     End Sub
     Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
     Friend WithEvents CmdStop As System.Windows.Forms.Button
-    Friend WithEvents CmdZOEk As System.Windows.Forms.Button
+    Friend WithEvents CmdZoek As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents CheckedListBox1 As System.Windows.Forms.CheckedListBox

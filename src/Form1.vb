@@ -11,7 +11,7 @@ Public Class Form1
     Private Sub CmdStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdStop.Click
         End
     End Sub
-    Private Sub CmdZOEk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdZOEk.Click
+    Private Sub CmdZoek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdZoek.Click
         For i As Integer = 0 To CheckedListBox1.CheckedItems.Count - 1 Step 1
             ListBox1.Items.Add(CheckedListBox1.CheckedItems.Item(i))
             Cursor = Cursors.WaitCursor

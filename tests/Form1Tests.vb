@@ -98,7 +98,7 @@ Public Class Form1Tests
             form.Show()
             Ctl(Of TextBox)(form, "TxtCopyVan").Text = root
             Check(form, "TXT", "LOG")
-            Ctl(Of Button)(form, "CmdZOEk").PerformClick()
+            Ctl(Of Button)(form, "CmdZoek").PerformClick()
             Assert.Equal(logs.OrderBy(Function(s) s), Ctl(Of ListBox)(form, "ListBox1").Items.Cast(Of String)().OrderBy(Function(s) s))
             ' The counters run on over both extensions: 2 + 3 files, 2 folders searched twice.
             Assert.Equal(" Files: 5", Ctl(Of Label)(form, "Label1").Text)
@@ -112,7 +112,7 @@ Public Class Form1Tests
             form.Show()
             Ctl(Of TextBox)(form, "TxtCopyVan").Text = Path.Combine(root, "missing")
             Check(form, "TXT")
-            Ctl(Of Button)(form, "CmdZOEk").PerformClick()
+            Ctl(Of Button)(form, "CmdZoek").PerformClick()
             Assert.Empty(Ctl(Of ListBox)(form, "ListBox1").Items)
         End Using
     End Sub
