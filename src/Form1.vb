@@ -186,8 +186,7 @@ Public Class Form1
 
     End Sub
     Private Sub CmdCopieerVan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim pathbestand As String = ""
-        pathbestand = openfile()
+        Dim pathbestand As String = openfile()
         If Not pathbestand = "" Then
             TxtCopyVan.Text = pathbestand
         End If
